@@ -338,14 +338,14 @@ CannotWrite:
                         If InitLine.Contains("maxgregorianyeartextbox") Then
                             MaxGregorianYearTextBox.Text = valueString
                         ElseIf InitLine.Contains("centurycontainstextbox") Then
-                            If Mid(InitLine, 1, 1) = "0" OrElse Mid(InitLine, 1, 4) = "1 bc" _
+                            If Val(valueString) = 0 OrElse Mid(InitLine, 1, 4) = "1 bc" _
                             OrElse Mid(InitLine, 1, 4) = "1bc" Then
                                 CenturyContainsTextBox.Text = "1 BC"
                             Else
                                 CenturyContainsTextBox.Text = valueString
                             End If
                         ElseIf InitLine.Contains("theyeartextbox") Then
-                            If Mid(InitLine, 1, 1) = "0" OrElse Mid(InitLine, 1, 4) = "1 bc" OrElse Mid(InitLine, 1, 4) = "1bc" Then
+                            If Val(valueString) = 0 OrElse Mid(InitLine, 1, 4) = "1 bc" OrElse Mid(InitLine, 1, 4) = "1bc" Then
                                 TheYearTextBox.Text = "1 BC"
                             Else
                                 TheYearTextBox.Text = valueString
@@ -408,8 +408,8 @@ CannotRead:
             ' A year below 1752 leaves before PreviousYearOption is updated.
             If CInt(MaxGregorianYearTextBox.Text) < 1752 Then
                 MaxGregorianYearTextBox.ForeColor = Color.Red
-                ' Changing Checked raises GregorianCheckBox_changed, and that handler moves the
-                ' focus.
+                ' Changing Checked raises GregorianCheckBox_changed, which returns at once while
+                ' maxYearChangeRunning is set, so the focus stays in this box.
                 GregorianCheckBox.Checked = False
                 maxYearChangeRunning = False
                 Exit Sub
@@ -452,7 +452,7 @@ CannotRead:
     End Sub
     Public Sub GregorianCheckBox_changed(sender As Object, e As EventArgs) _
     Handles GregorianCheckBox.CheckedChanged
-        If justStarting Then Exit Sub
+        If justStarting OrElse maxYearChangeRunning Then Exit Sub
         If GregorianCheckBox.Checked Then
             'Ensure maxGregorianYearTextBox is at least 1752
             If MaxGregorianYearTextBox.Text = "" _
@@ -472,14 +472,9 @@ CannotRead:
         End If
     End Sub
 
-    ''' <summary>
-    ''' CenturyContainsTextBox also has its own TextChanged handler, so both run for that box, each
-    ''' with its own guard flag.
-    ''' </summary>
     Private Sub AnyYearTextBox_TextChanged(sender As Object, e As EventArgs) _
     Handles _
-    TheYearTextBox.TextChanged,
-    CenturyContainsTextBox.TextChanged
+    TheYearTextBox.TextChanged
         'This event procedure handler is common to all the year textboxes
         'Restrict the textboxes to only contain dates less than 2800
         'If less than 4 digits, and on entering a numeric character, this

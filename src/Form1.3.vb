@@ -38,9 +38,7 @@ Partial Public Class Form1
         ShowTrueAnswerButton.ForeColor = Color.Black
         ShowWorkingButton.Text = "Show working"
         ShowWorkingButton.ForeColor = Color.Black
-        ' This uses validDateEnteredGbl as last set, with no new PrelimDateScan, unlike the
-        ' Enter-key path.
-        If Not validDateEnteredGbl Then
+        If Not PrelimDateScan() Then  'Sets validDateEnteredGbl.
             TidyInvalidDate()
             Exit Sub
         End If
@@ -144,7 +142,7 @@ Partial Public Class Form1
             Me.MaximumSize = New Size(624, InitHeight)
             Me.MinimumSize = Me.MaximumSize
         Else
-            DelFlag = CStr(e.KeyChar) = BS
+            DelFlag = CStr(e.KeyChar) = Back
         End If
     End Sub
 
@@ -441,7 +439,7 @@ Partial Public Class Form1
         dateChangedByProgram = True
         DateTextBox.Text = GetRandomDate()
         dateChangedByProgram = False
-        validDateEnteredGbl = True 'Known to be true here.
+        validDateEnteredGbl = questYear <> -1 'True once a date was drawn.
         DateTextBox.ForeColor = Color.Black
         ' questYear = -1 means GetRandomDate returned without a date. The handled case is a
         ' checked Gregorian box with an empty or sub-1752 maximum; any other way here ends the
@@ -471,6 +469,7 @@ Partial Public Class Form1
             Exit Sub
         End If
         If questYear >= 2800 Then 'Julian algorithms fail from 2800 on.
+            ShowRevisedJulian()
         Else
             Me.MaximumSize = New Size(624, InitHeight)
             Me.MinimumSize = Me.MaximumSize
@@ -694,7 +693,7 @@ Partial Public Class Form1
     'Function for Julian.
     Private Function DateFromJulian() As String
 
-        Dim j_day_min As Integer = 0          '1 BC, i.e. year 0
+        Dim j_day_min As Integer = 1          '1 January 1 BC, i.e. year 0
         Dim j_day_max As Integer = 640163     'mid Sept 1582 day, one before change-over day.
 
         ' The upper bound of Next is exclusive, hence the + 1. The Julian range ends at 640163 and

@@ -291,7 +291,7 @@ Partial Public Class Form1
         If questYear \ 100 = 0 Then
             AnchorCommentLabel.Text = "The anchor day is the last weekday of February in the year 1 BC. (28 February ""0000"")."
         Else
-            AnchorCommentLabel.Text = "The anchor day is the last weekday of February in the first year of the century (February " & CStr(questYear \ 100 * 100) & ")."
+            AnchorCommentLabel.Text = "The anchor day is the last weekday of February in the first year of the century (February " & CStr((questYear \ 100) * 100) & ")."
         End If
         DoomsdayDefinitionLabel.Text = "Doomsday is the last weekday of February in the year of the given date (February " & String.Format("{0:D4}", questYear) & ")."
         ' first see if YEAR has anchor day in anchor table

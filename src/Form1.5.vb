@@ -12,6 +12,7 @@ Partial Public Class Form1
         ' Every exit below must reset this flag, or later calls would keep returning the stale
         ' result.
         DateIsValidRunning = True
+        validDateEnteredGbl = False
 
         'set defaults
         DateTextBox.ForeColor = Color.Black
@@ -30,8 +31,7 @@ Partial Public Class Form1
         If DateTextBox.ForeColor = Color.Gray Then
             'not a correct date
             DateIsValidRunning = False
-            ' Early exits return validDateEnteredGbl rather than False. DateTextBox_KeyDown sets
-            ' it to False on each key.
+            ' Early exits return validDateEnteredGbl, which was cleared above, so they return False.
             Return validDateEnteredGbl
         End If
 
@@ -41,11 +41,10 @@ Partial Public Class Form1
             Return validDateEnteredGbl
         End If
 
-        PickDateText = Replace(PickDateText, "BC", "BC", 1, 1)
+        PickDateText = Replace(PickDateText, "BC", "BC", 1, 1, CompareMethod.Text)
         ' 1 BC becomes year 0000, which the year pass accepts because it takes 0 as a year.
         ' LeapYear treats year 0 as a common year.
         PickDateText = Replace(PickDateText, "1 BC", "0000", 1, 1) 'always in form of "? BC" as valid input
-        'NB replace("1bc", "1BC") does not get carried out
         PickDateText = Replace(PickDateText, "1BC", "0000", 1, 1)
         ' Dashes, slashes and backslashes all become spaces, so the split below sees one kind of
         ' separator.
@@ -162,7 +161,7 @@ Partial Public Class Form1
 
                         If i < 0 Then
 
-                            questDayOfMonth = i
+                            questDayOfMonth = -i
                             thing(j) = "X" 'will flag that this entry has been used
 
                         Else
@@ -478,7 +477,7 @@ Partial Public Class Form1
 
 
         ' A space or one of these letters clears the placeholder before the key lands.
-        If " ABCDEFGHIJLMNOPRSTUVYabcdefghijlmnoprstuvy".Contains(ChrW(e.KeyValue)) Then
+        If " ABCDEFGHIJLMNOPRSTUVYabcdefghijlmnoprstuvy".Contains(ChrW(e.KeyCode)) Then
             GoTo DateTextFirstTime
         End If
 
@@ -532,8 +531,8 @@ DateTextFirstTime:
 
     Private Sub UserAnswerTextBox_KeyDown(sender As Object, e As KeyEventArgs) Handles UserAnswerTextBox.KeyDown
 
-        If "ADEFHIMNORSTUWYadefhimnorstuwy".Contains(ChrW(e.KeyValue)) Then
-            'first letter of a day of week is typed then clear the box
+        If "0123456ADEFHIMNORSTUWYadefhimnorstuwy".Contains(ChrW(e.KeyCode)) Then
+            'first letter of a day of week, or its number, is typed then clear the box
             If UserAnswerTextBox.ForeColor = Color.Gray OrElse
                 UserAnswerTextBox.Text = "Enter a weekday" OrElse
                 UserAnswerTextBox.Text = "" Then
@@ -550,8 +549,8 @@ DateTextFirstTime:
             Exit Sub
         End If
 
-        Dim keyChar As Char = Convert.ToChar(e.KeyValue)
-        If "ADEFHIMNORSTUWYadefhimnorstuwy".Contains(keyChar) Then
+        Dim keyChar As Char = Convert.ToChar(e.KeyCode)
+        If "0123456ADEFHIMNORSTUWYadefhimnorstuwy".Contains(keyChar) Then
             Exit Sub
         End If
 
@@ -578,8 +577,8 @@ DateTextFirstTime:
                 Exit Sub
             End If
         End If
-        ' Every key not let through above, such as a digit, never reaches the box. So only weekday
-        ' letters and editing keys change the answer.
+        ' Every key not let through above, such as a 7, never reaches the box. So only weekday
+        ' letters, the digits 0 to 6 and editing keys change the answer.
         e.SuppressKeyPress = True 'disable the keypress completely
 
     End Sub

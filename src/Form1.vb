@@ -188,21 +188,10 @@ Partial Public Class Form1
         UserWeekday = ""
 
         MnemonicsForm.Hide()
-        MnemonicLabel.Text = "Show mnemonics"
+        ShowMnemonicsButton.Text = "Show mnemonics"
 
         NotesForm.Hide()
         NotesButton.Text = "Show notes"
-
-        ' If the log directory holds today's "(2).log" file then set the log file name to it.
-
-        If Directory.Exists(logPath) Then
-
-            If File.Exists(logPath & "\" & "Doomsday " & DateToday & " (2).log") Then
-
-                logFileName = "Doomsday " & DateToday & " (2).log"
-
-            End If
-        End If
 
         YearChangeRunning = False
         maxYearChangeRunning = False
@@ -258,6 +247,17 @@ Partial Public Class Form1
         DateToday = String.Format("{0:yyyy-MM-dd}", DateTime.Now)
         logFileName = "Doomsday " & DateToday & ".log"
 
+        ' If the log directory holds today's "(2).log" file then set the log file name to it.
+
+        If Directory.Exists(logPath) Then
+
+            If File.Exists(logPath & "\" & "Doomsday " & DateToday & " (2).log") Then
+
+                logFileName = "Doomsday " & DateToday & " (2).log"
+
+            End If
+        End If
+
         DateTextBox.Focus()
 
         ' justStarting stays True through Load and all of the setup above.
@@ -274,9 +274,9 @@ Partial Public Class Form1
         ' This pattern matches both the daily log names and their " (2)" variants.
         Dim pFilter As String = "Doomsday *.log"
 
-        ' An empty box must become "0" before the CInt conversion below.
+        ' An empty box keeps 10 logs, as in the designer and WriteIniOptionsFile.
         If MaxLogFilesTextbox.Text = "" Then
-            MaxLogFilesTextbox.Text = "0"
+            MaxLogFilesTextbox.Text = "10"
         End If
 
         ' optionsSavedGbl starts True in Load, so the user is only asked here after something
@@ -300,7 +300,7 @@ Partial Public Class Form1
         Dim logFiles As List(Of FileInfo) = (From filePath In files Select New FileInfo(filePath)).OrderBy(Function(fileInfo) fileInfo.CreationTime).ToList
         ' Only the newest fileCount files are kept: with 12 logs and fileCount 10, the oldest 2
         ' are deleted. When there are fewer logs than fileCount, Take gets a negative count and
-        ' returns nothing. An empty box was set to "0" above, which removes every log.
+        ' returns nothing.
         Dim filesToDelete = logFiles.Take(logFiles.Count - fileCount)
         Dim errorInfo As Exception
         Dim rep As Integer
@@ -364,11 +364,7 @@ Partial Public Class Form1
 
         '  Get path to the program and ini file.
 
-        exePath = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().CodeBase)
-        ' CodeBase is a URI, and GetDirectoryName turns it into a path starting with the 6
-        ' characters "file:\", so dropping them leaves the plain directory: "file:\C:\Apps"
-        ' becomes "C:\Apps".
-        exePath = exePath.Substring(6, exePath.Length - 6)
+        exePath = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location)
 
     End Sub
 
