@@ -64,9 +64,7 @@ Public Class JobTests
             main.GetRandomDateButton.PerformClick()
             Dim expected As String = String.Format(If(highest, last, first), Now.Year, Now.Year - 1, Now.Year + 1, century, century + 99)
             Assert.Equal(expected, main.DateTextBox.Text)
-            Dim parts() As String = expected.Split(" "c)
-            Dim weekday As String = Window.TrueWeekday(CInt(parts(0)), Date.ParseExact(parts(1), "MMMM", Globalization.CultureInfo.InvariantCulture).Month, CInt(parts(2)))
-            Window.Type(main.UserAnswerTextBox, weekday & vbCr)
+            Window.Type(main.UserAnswerTextBox, Window.TrueWeekday(expected) & vbCr)
             Assert.Equal("Correct", main.CorrectTextBox.Text)
         Next
     End Sub
@@ -237,7 +235,6 @@ Public Class JobTests
             File.WriteAllText(Path.Combine(Window.LogFolder, logName), "")
         Next
         main.MaxLogFilesTextbox.Text = ""
-        Window.AnswerMessages("No")
         main.Close()
         Assert.Equal(10, Directory.GetFiles(Window.LogFolder).Length)
         Assert.False(File.Exists(Path.Combine(Window.LogFolder, logs(0))))

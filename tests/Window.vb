@@ -13,11 +13,10 @@ Friend Module Window
     Friend ReadOnly IniPath As String = Path.Combine(Path.GetDirectoryName(GetType(Doomsday5.Form1).Assembly.Location), "Doomsday.ini")
     Friend ReadOnly TodaysLog As String = "Doomsday " & Format(Now, "yyyy-MM-dd") & ".log"
     Private WithEvents MessageTimer As New Timer With {.Interval = 100}
-    Private messageAnswer As String
 
     ''' <summary>Without iniText no Doomsday.ini is left beside the program.</summary>
     Friend Function Start(Optional iniText As String = Nothing, Optional logs() As String = Nothing) As Doomsday5.Form1
-        MessageTimer.Stop()
+        MessageTimer.Start()
         With Doomsday5.My.MyProject.Forms
             .Form1 = Nothing
             .NotesForm = Nothing
@@ -50,16 +49,11 @@ Friend Module Window
         Loop
     End Sub
 
-    ''' <summary>Clicks the button of that caption in every message box until the next Start.</summary>
-    Friend Sub AnswerMessages(answer As String)
-        messageAnswer = answer
-        MessageTimer.Start()
-    End Sub
-
+    ''' <summary>A message box would block the test: each one is answered No, or OK.</summary>
     Private Sub MessageTimer_Tick() Handles MessageTimer.Tick
         For Each open As Form In Application.OpenForms
             For Each button In open.Controls.OfType(Of Button)()
-                If TypeName(open) = "MessageBoxForm" AndAlso button.Text = messageAnswer Then
+                If TypeName(open) = "MessageBoxForm" AndAlso (button.Text = "No" OrElse button.Text = "OK") Then
                     button.PerformClick()
                     Exit Sub
                 End If
@@ -106,11 +100,15 @@ Friend Module Window
     End Sub
 
     ''' <summary>
-    ''' The weekday from the framework's calendars: Julian before 14 September 1752, Gregorian
-    ''' from then on. Year 0 (1 BC) is a common year, 365 days before year 1, whose weekdays the
-    ''' Julian calendar repeats in year 29.
+    ''' The weekday of a date such as "14 September 1752" from the framework's calendars: Julian
+    ''' before 14 September 1752, Gregorian from then on. Year 0 (1 BC) is a common year, 365 days
+    ''' before year 1, whose weekdays the Julian calendar repeats in year 29.
     ''' </summary>
-    Friend Function TrueWeekday(day As Integer, month As Integer, year As Integer) As String
+    Friend Function TrueWeekday(dateText As String) As String
+        Dim parts() As String = dateText.Split(" "c)
+        Dim day As Integer = CInt(parts(0))
+        Dim month As Integer = Date.ParseExact(parts(1), "MMMM", CultureInfo.InvariantCulture).Month
+        Dim year As Integer = CInt(parts(2))
         Dim weekday As Integer
         If year * 10000 + month * 100 + day >= 17520914 Then
             weekday = New Date(year, month, day).DayOfWeek
