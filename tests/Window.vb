@@ -16,6 +16,8 @@ Friend Module Window
 
     ''' <summary>Without iniText no Doomsday.ini is left beside the program.</summary>
     Friend Function Start(Optional iniText As String = Nothing, Optional logs() As String = Nothing) As Doomsday5.Form1
+        ' Mono ticks a timer on the thread that started it, so it starts anew on this test's thread.
+        MessageTimer.Stop()
         MessageTimer.Start()
         With Doomsday5.My.MyProject.Forms
             .Form1 = Nothing
