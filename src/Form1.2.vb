@@ -249,8 +249,8 @@ CannotWrite:
     End Sub
 
     Private Sub ReadIniOptionsFile()
-        ' Stays True unless some checkbox line says yes; a file with every checkbox No, or with
-        ' none, is followed by SetInitialDefaults.
+        ' Stays True unless some checkbox line says yes; no file, or a file with every checkbox No
+        ' or with none, is followed by SetInitialDefaults.
         Dim DefaultStatus As Boolean = True
         Dim ChecktoSet As Boolean
         If File.Exists(iniPath) Then
@@ -357,9 +357,9 @@ CannotWrite:
                 End If
             Loop
             FileClose(readerIniOptions)
-            If DefaultStatus Then
-                SetInitialDefaults()
-            End If
+        End If
+        If DefaultStatus Then
+            SetInitialDefaults()
         End If
         ' Also reached when no file exists, so the current options count as saved.
         optionsSavedGbl = True

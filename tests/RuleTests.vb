@@ -102,6 +102,17 @@ Public Class RuleTests
     End Sub
 
     <Fact>
+    Public Sub DrawWithNoOptionAndNoOptionsFileTakesTheDefaults()
+        Dim main = Window.Start()
+        main.ThisYearCheckBox.Checked = False
+        main.LastYearCheckBox.Checked = False
+        main.NextYearCheckBox.Checked = False
+        main.GetRandomDateButton.PerformClick()
+        Assert.True(main.ThisYearCheckBox.Checked And main.LastYearCheckBox.Checked And main.NextYearCheckBox.Checked)
+        Assert.Contains(CInt(Right(main.DateTextBox.Text, 4)), {Now.Year - 1, Now.Year, Now.Year + 1})
+    End Sub
+
+    <Fact>
     Public Sub RandomDateFrom2800ShowsTheRevisedJulianNote()
         Dim main = Window.Start()
         main.TheYearTextBox.Text = "2850"
