@@ -131,10 +131,10 @@ LogFileError:
 
         WriteIniOptionsFile()
 
-        ' WriteIniOptionsFile runs first and fills an empty box with a default, so CInt here never
-        ' sees empty text. The file is written even when the year is below 1752; the box is then
-        ' only marked red and focused.
-        If CInt(MaxGregorianYearTextBox.Text) < 1752 Then
+        ' WriteIniOptionsFile runs first and fills an empty box with a default, unless the file
+        ' cannot be written; Val then reads an empty box as 0. The file is written even when the
+        ' year is below 1752; the box is then only marked red and focused.
+        If Val(MaxGregorianYearTextBox.Text) < 1752 Then
             MaxGregorianYearTextBox.ForeColor = Color.Red
             MaxGregorianYearTextBox.Focus()
         Else
@@ -397,7 +397,7 @@ CannotRead:
 
         If optionDate = "" Then
             'Save option as possibly a single numeric
-            PreviousYearOption = ""
+            PreviousMaxYearOption = ""
             MaxGregorianYearTextBox.Select(MaxGregorianYearTextBox.Text.Length, 0)
             GregorianCheckBox.Checked = False
             maxYearChangeRunning = False
@@ -405,7 +405,7 @@ CannotRead:
         End If
 
         If IsNumeric(MaxGregorianYearTextBox.Text) Then
-            ' A year below 1752 leaves before PreviousYearOption is updated.
+            ' A year below 1752 leaves before PreviousMaxYearOption is updated.
             If CInt(MaxGregorianYearTextBox.Text) < 1752 Then
                 MaxGregorianYearTextBox.ForeColor = Color.Red
                 ' Changing Checked raises GregorianCheckBox_changed, which returns at once while
@@ -423,7 +423,7 @@ CannotRead:
         ' cursor moves one left to where it was before the keystroke.
         If Len(optionDate) > 4 Then
             YearCursorPos = MaxGregorianYearTextBox.SelectionStart - 1
-            MaxGregorianYearTextBox.Text = PreviousYearOption
+            MaxGregorianYearTextBox.Text = PreviousMaxYearOption
             MaxGregorianYearTextBox.Select(YearCursorPos, 0)
             maxYearChangeRunning = False
             Exit Sub
@@ -447,7 +447,7 @@ CannotRead:
 
         ' The last accepted text and cursor, used to undo the next over-long entry.
         YearCursorPos = MaxGregorianYearTextBox.SelectionStart
-        PreviousYearOption = MaxGregorianYearTextBox.Text
+        PreviousMaxYearOption = MaxGregorianYearTextBox.Text
         maxYearChangeRunning = False
     End Sub
     Public Sub GregorianCheckBox_changed(sender As Object, e As EventArgs) _
@@ -696,8 +696,9 @@ Handles MaxLogFilesTextbox.TextChanged
             Return False
         Else
             ' The first two characters are looked up without case: "thursday" gives "th", found at
-            ' 9, so True. Fewer than two characters always fail.
-            Return InStr("SuMoTuWeThFrSa", Mid(userAnswer, 1, 2), CompareMethod.Text) >= 1
+            ' 9, so True. Only an odd position starts an abbreviation, so "ot" from "MoTu" fails.
+            ' Fewer than two characters always fail.
+            Return InStr("SuMoTuWeThFrSa", Mid(userAnswer, 1, 2), CompareMethod.Text) Mod 2 = 1
         End If
     End Function
 

@@ -26,8 +26,7 @@ Partial Public Class Form1
         Application.DoEvents()
 
         ' The colour was set to black above, so gray here means an event run during DoEvents put a
-        ' placeholder back. This includes the "Enter a date" spelling, which the text check below
-        ' does not match.
+        ' placeholder back. The text check below takes either spelling of the placeholder.
         If DateTextBox.ForeColor = Color.Gray Then
             'not a correct date
             DateIsValidRunning = False
@@ -35,7 +34,7 @@ Partial Public Class Form1
             Return validDateEnteredGbl
         End If
 
-        If PickDateText = "" OrElse PickDateText = "Enter a Date" Then
+        If PickDateText = "" OrElse LCase(PickDateText) = "enter a date" Then
             'not a correct date
             DateIsValidRunning = False
             Return validDateEnteredGbl
@@ -178,8 +177,10 @@ Partial Public Class Form1
             If thing(j) <> "X" Then
                 ' Only words that passed IsNumeric reach here, because the month and ordinal
                 ' passes marked or rejected all the others. A value above 31, or exactly 0, cannot
-                ' be a day or a month, so it is a year.
-                If CInt(thing(j)) > 31 OrElse CInt(thing(j)) = 0 Then
+                ' be a day or a month, so it is a year. CDbl takes a number of any length, and a
+                ' year above 9999 is held at 10000, so CInt cannot overflow and the check below
+                ' rejects it.
+                If CDbl(thing(j)) > 31 OrElse CInt(thing(j)) = 0 Then
                     'it's a year in all languages
 
                     If questYear >= 0 Then
@@ -189,7 +190,7 @@ Partial Public Class Form1
                         Return validDateEnteredGbl
                     End If
 
-                    questYear = CInt(thing(j))
+                    questYear = CInt(Math.Min(CDbl(thing(j)), 10000))
                     thing(j) = "X" 'will flag that this entry has been used
 
                     If questYear > 9999 Then
@@ -374,8 +375,9 @@ Partial Public Class Form1
 
         ' Extract numeric value using regex
         ' This regex extracts the characters from the beginning of the text
-        ' up until the first character that is not a digit (0-9)
-        Dim numericValue As String = Regex.Match(ordinal, "^\d+").Value
+        ' up until the first character that is not a digit (0-9), nine at most, so that
+        ' Convert.ToInt32 cannot overflow; any further digits fail as part of the suffix
+        Dim numericValue As String = Regex.Match(ordinal, "^\d{1,9}").Value
 
         ' Extract suffix by skipping numeric characters
         Dim suffix As String = ordinal.Substring(numericValue.Length).ToLower()
@@ -396,9 +398,11 @@ Partial Public Class Form1
         ' Special case: handle exceptions for the teens
         Dim numMod As Integer = num Mod 100
         ' Without this, "11th", "12th" and "13th" would fail the last-digit test below, which asks
-        ' for st, nd or rd.
+        ' for st, nd or rd. Any other suffix but "t", which expands to "th" below, is wrong for them.
         If numMod >= 11 AndAlso numMod <= 13 AndAlso suffix = "th" Then
             Return num
+        ElseIf numMod >= 11 AndAlso numMod <= 13 AndAlso suffix <> "t" Then
+            Return 0
         End If
 
         ' Check suffixes
@@ -508,7 +512,7 @@ Partial Public Class Form1
 DateTextFirstTime:
 
         If DateTextBox.ForeColor = Color.Gray OrElse
-            DateTextBox.Text = "Enter a Date" Then
+            LCase(DateTextBox.Text) = "enter a date" Then
             DateTextBox.ForeColor = Color.Black
             DateTextBox.Text = ""
         End If
@@ -531,7 +535,7 @@ DateTextFirstTime:
 
     Private Sub UserAnswerTextBox_KeyDown(sender As Object, e As KeyEventArgs) Handles UserAnswerTextBox.KeyDown
 
-        If "0123456ADEFHIMNORSTUWYadefhimnorstuwy".Contains(ChrW(e.KeyCode)) Then
+        If "0123456ADEFHIMNORSTUWY".Contains(ChrW(e.KeyCode)) OrElse (e.KeyCode >= Keys.NumPad0 AndAlso e.KeyCode <= Keys.NumPad6) Then
             'first letter of a day of week, or its number, is typed then clear the box
             If UserAnswerTextBox.ForeColor = Color.Gray OrElse
                 UserAnswerTextBox.Text = "Enter a weekday" OrElse
@@ -550,7 +554,7 @@ DateTextFirstTime:
         End If
 
         Dim keyChar As Char = Convert.ToChar(e.KeyCode)
-        If "0123456ADEFHIMNORSTUWYadefhimnorstuwy".Contains(keyChar) Then
+        If "0123456ADEFHIMNORSTUWY".Contains(keyChar) OrElse (e.KeyCode >= Keys.NumPad0 AndAlso e.KeyCode <= Keys.NumPad6) Then
             Exit Sub
         End If
 

@@ -46,6 +46,7 @@ Partial Public Class Form1
     Private DoomsdayDateText As String
     Private PickDateText As String
     Private PreviousYearOption As String
+    Private PreviousMaxYearOption As String
     Private PreviousCenturyOption As String
     Private PreviousMaxLogFiles As String
     Private PreviousDate As String

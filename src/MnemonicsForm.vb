@@ -6,7 +6,8 @@ Public Class MnemonicsForm
         Me.MaximumSize = New Size(531, 530)
     End Sub
 
-    Private Sub MnemonicsForm_closing() Handles Me.Closing
+    Private Sub MnemonicsForm_closing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+        e.Cancel = True
         Me.Hide()
         ' Form1 here is the default instance, so the caption resets on that instance.
         Form1.ShowMnemonicsButton.Text = "Show mnemonics"

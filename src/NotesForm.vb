@@ -47,9 +47,10 @@ Public Class NotesForm
         Visiblility("General Comments", "GeneralLabel")
 
     End Sub
-    Private Sub NotesForm_closing() Handles Me.Closing
+    Private Sub NotesForm_closing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
 
-        ' hide notes form and reset name on button
+        ' hide notes form instead of closing it and reset name on button
+        e.Cancel = True
         Me.Hide()
         ' This resets the caption of the main form's button so that it matches the hidden window.
         Form1.NotesButton.Text = "Show notes"

@@ -33,6 +33,13 @@ Public Class JobTests
         Window.TypeOver(main.DateTextBox, "1/1/2800")
         Assert.True(main.RevisedJulianLabel.Visible)
         Assert.Equal("Enter a weekday", main.UserAnswerTextBox.Text)
+
+        ' The placeholder of an emptied box gives way to the next key, also after a check.
+        main.DateTextBox.Text = ""
+        Window.Press(main.DateTextBox, Keys.Back)
+        main.CheckAnswerButton.PerformClick()
+        Window.Type(main.DateTextBox, "25/12/2026")
+        Assert.Equal("25/12/2026", main.DateTextBox.Text)
     End Sub
 
     <Theory>
@@ -182,6 +189,7 @@ Public Class JobTests
         Assert.Equal("Save options", main.SaveOptionsButton.Text)
 
         main.TheYearTextBox.Text = "1066"
+        main.MaxGregorianYearTextBox.Text = "2000"
         Window.Type(main.TheYearTextBox, "5")
         Assert.Equal("1066", main.TheYearTextBox.Text)
         main.CenturyContainsTextBox.Select(4, 0)
@@ -214,6 +222,15 @@ Public Class JobTests
         Assert.Equal("100", main.MaxLogFilesTextbox.Text)
         Assert.True(main.TheYearCheckBox.Checked And main.GregorianCheckBox.Checked)
         Assert.False(main.ThisYearCheckBox.Checked)
+
+        ' An options file that cannot be written leaves an empty maximum year unsaved.
+        File.Delete(Window.IniPath)
+        Directory.CreateDirectory(Window.IniPath)
+        main.MaxGregorianYearTextBox.Text = ""
+        Dim unwritten As Exception = Record.Exception(Sub() main.SaveOptionsButton.PerformClick())
+        Directory.Delete(Window.IniPath)
+        Assert.Null(unwritten)
+        Assert.Equal("Save options", main.SaveOptionsButton.Text)
     End Sub
 
     <Fact>

@@ -19,6 +19,8 @@ Public Class RuleTests
     <InlineData("31 4 2026", "Invalid Date")>
     <InlineData("29 2 2023", "Invalid Date")>
     <InlineData("3x march 2020", "Invalid Date")>
+    <InlineData("12345678901 dec 2026", "Invalid Date")>
+    <InlineData("12345678901st dec 2026", "Invalid Date")>
     Public Sub DatesAreReadInTheirFormats(typed As String, expected As String)
         Dim main = Window.Start()
         main.DateTextBox.Text = typed
