@@ -25,7 +25,7 @@ Partial Public Class Form1
             Exit Sub
         End If
         'Next statement is done here so that UserAnswerTextBox_KeyPress does not need to be run.
-        Me.MaximumSize = New Size(624, InitHeight)
+        Me.MaximumSize = New Size(InitWidth, InitHeight)
         Me.MinimumSize = Me.MaximumSize
         CheckAnswer()
         DoNotReEnter = True
@@ -69,7 +69,7 @@ Partial Public Class Form1
             UserAnswerTextBox.Focus()
             UserAnswerTextBox.SelectAll()
         End If
-        Me.MaximumSize = New Size(624, InitHeight)
+        Me.MaximumSize = New Size(InitWidth, InitHeight)
         Me.MinimumSize = Me.MaximumSize
     End Sub
 
@@ -82,7 +82,7 @@ Partial Public Class Form1
        ShowWorkingButton.Text <> "Really show?" AndAlso
           Not setTestRunning Then Exit Sub
         CheckYourAnswer()
-        Me.MaximumSize = New Size(624, WorkHeight)
+        Me.MaximumSize = New Size(WorkWidth, WorkHeight)
         Me.MinimumSize = Me.MaximumSize
         DateTextBox.SelectionStart = 0     'Put cursor at start of Date box.
         DateTextBox.SelectionLength = 0
@@ -109,7 +109,7 @@ Partial Public Class Form1
         Else
             ShowTrueAnswerButton.Text = "Really show?"
             ShowTrueAnswerButton.ForeColor = Color.Red
-            Me.MaximumSize = New Size(624, InitHeight)
+            Me.MaximumSize = New Size(InitWidth, InitHeight)
             Me.MinimumSize = Me.MaximumSize
         End If
         DoNotReEnter = True
@@ -139,7 +139,7 @@ Partial Public Class Form1
             End If
             CheckYourAnswer()
             DatesGroupBox.Select()
-            Me.MaximumSize = New Size(624, InitHeight)
+            Me.MaximumSize = New Size(InitWidth, InitHeight)
             Me.MinimumSize = Me.MaximumSize
         Else
             DelFlag = CStr(e.KeyChar) = Back
@@ -169,7 +169,7 @@ Partial Public Class Form1
             CorrectTextBox.Text = ""
             CorrectTextBox.ForeColor = Color.Black
             UserAnswerTextBox.ForeColor = Color.Black
-            Me.MaximumSize = New Size(624, InitHeight)
+            Me.MaximumSize = New Size(InitWidth, InitHeight)
             Me.MinimumSize = Me.MaximumSize
             If Not DelFlag Then CompleteUserAnswer()
         End If
@@ -282,7 +282,7 @@ Partial Public Class Form1
         Else
             ShowWorkingButton.Text = "Really show?"
             ShowWorkingButton.ForeColor = Color.Red
-            Me.MaximumSize = New Size(624, InitHeight)
+            Me.MaximumSize = New Size(InitWidth, InitHeight)
             Me.MinimumSize = Me.MaximumSize
         End If
         DoNotReEnter = True
@@ -333,18 +333,18 @@ Partial Public Class Form1
         'if necessary.
         If validDateEnteredGbl AndAlso questYear = 1752 AndAlso
                   questMonth = 9 AndAlso questDayOfMonth > 2 AndAlso questDayOfMonth < 14 Then
-            MissingDatesLabel.Location = New Point(3, 164)
+            MissingDatesLabel.Location = New Point(MissingDatesLeft, MissingDatesTop)
             MissingDatesLabel.Visible = True
-            MissingDatesLabel.Width = 624
+            MissingDatesLabel.Width = MissingDatesWidth
             MissingDatesLabel.Height = MissingDatesHeight
             MissingDatesLabel.BringToFront()
-            Me.MaximumSize = New Size(624, MissingFormHeight)
+            Me.MaximumSize = New Size(MissingFormWidth, MissingFormHeight)
             Me.MinimumSize = Me.MaximumSize
         ElseIf questYear >= 2800 Then 'Julian algorithms fail from 2800 on.
             ShowRevisedJulian()
         Else
             RevisedJulianLabel.Visible = False
-            Me.MaximumSize = New Size(624, InitHeight)
+            Me.MaximumSize = New Size(InitWidth, InitHeight)
             Me.MinimumSize = Me.MaximumSize
         End If
         DateChangeRunning = False
@@ -407,12 +407,12 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ShowRevisedJulian()
-        RevisedJulianLabel.Location = New Drawing.Point(3, 164)
+        RevisedJulianLabel.Location = New Drawing.Point(RevisedDatesLeft, RevisedDatesTop)
         RevisedJulianLabel.Visible = True
-        RevisedJulianLabel.Width = 624
+        RevisedJulianLabel.Width = RevisedDatesWidth
         RevisedJulianLabel.Height = RevisedDatesHeight
         RevisedJulianLabel.BringToFront()
-        Me.MaximumSize = New Size(624, RevisedFormHeight)
+        Me.MaximumSize = New Size(RevisedFormWidth, RevisedFormHeight)
         Me.MinimumSize = Me.MaximumSize
     End Sub
 
@@ -464,14 +464,14 @@ Partial Public Class Form1
                 "Program will exit.")
                 End
             End If
-            Me.MaximumSize = New Size(624, InitHeight)
+            Me.MaximumSize = New Size(InitWidth, InitHeight)
             Me.MinimumSize = Me.MaximumSize
             Exit Sub
         End If
         If questYear >= 2800 Then 'Julian algorithms fail from 2800 on.
             ShowRevisedJulian()
         Else
-            Me.MaximumSize = New Size(624, InitHeight)
+            Me.MaximumSize = New Size(InitWidth, InitHeight)
             Me.MinimumSize = Me.MaximumSize
         End If
         UserAnswerTextBox.Select()
@@ -580,7 +580,7 @@ Partial Public Class Form1
                 'and fall through to the next global section.
             End If
         End If
-        Me.Width = 624
+        Me.Width = InitWidth
         Me.Height = InitHeight
         FinalWeekdayTextBox.ForeColor = Color.Black
         Dim randNum As Integer

@@ -284,7 +284,7 @@ Partial Public Class Form1
         AnchorTextBox.Text = ""
         LeapYearsInRemainderTextBox.Text = ""
         AddRemainderTextBox.Text = ""
-        Width = 624
+        Width = CheckWidth
         Height = CheckHeight
         FinalWeekdayTextBox.ForeColor = Color.Black
         FinalWeekdayTextBox.Text = ""

@@ -441,8 +441,8 @@ CannotRead:
         RevisedJulianLabel.Visible = False
         OptionsGroupBox.Text = "Choose options to be included in random date selection"
         OptionsGroupBox.ForeColor = Color.Black
-        ' Equal maximum and minimum sizes fix the form at width 624 and height InitHeight.
-        Me.MaximumSize = New System.Drawing.Size(624, InitHeight)
+        ' Equal maximum and minimum sizes fix the form at InitWidth by InitHeight.
+        Me.MaximumSize = New System.Drawing.Size(InitWidth, InitHeight)
         Me.MinimumSize = Me.MaximumSize
 
         ' The last accepted text and cursor, used to undo the next over-long entry.
@@ -517,7 +517,7 @@ CannotRead:
         RevisedJulianLabel.Visible = False
         OptionsGroupBox.Text = "Choose options to be included in random date selection"
         OptionsGroupBox.ForeColor = Color.Black
-        Me.MaximumSize = New System.Drawing.Size(624, InitHeight)
+        Me.MaximumSize = New System.Drawing.Size(InitWidth, InitHeight)
         Me.MinimumSize = Me.MaximumSize
         YearCursorPos = sendbox.SelectionStart
         PreviousYearOption = sendbox.Text
@@ -589,7 +589,7 @@ CannotRead:
         RevisedJulianLabel.Visible = False
         OptionsGroupBox.Text = "Choose options to be included in random date selection"
         OptionsGroupBox.ForeColor = Color.Black
-        Me.MaximumSize = New System.Drawing.Size(624, InitHeight)
+        Me.MaximumSize = New System.Drawing.Size(InitWidth, InitHeight)
         Me.MinimumSize = Me.MaximumSize
         CenturyCursorPos = CenturyContainsTextBox.SelectionStart
         PreviousCenturyOption = CenturyContainsTextBox.Text
@@ -680,7 +680,7 @@ Handles MaxLogFilesTextbox.TextChanged
             DateTextBox.SelectionStart = 0
             DateTextBox.SelectionLength = 0
             DateTextBox.Focus()
-            MaximumSize = New System.Drawing.Size(624, InitHeight)
+            MaximumSize = New System.Drawing.Size(InitWidth, InitHeight)
             MinimumSize = MaximumSize
         End If
 

@@ -148,7 +148,7 @@ Partial Public Class Form1
 
         ' Setting MaximumSize and MinimumSize to the same size stops the user from resizing the
         ' form.
-        Size = New Size(624, InitHeight)
+        Size = New Size(InitWidth, InitHeight)
 
         MaximumSize = Size
         MinimumSize = Size
