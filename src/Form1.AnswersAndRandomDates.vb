@@ -539,22 +539,15 @@ Partial Public Class Form1
         questMonth = -1
         questYear = -1
         Dim randomDate As String
-        Dim this_year As Integer = Now.Year
-        Dim theYear As Integer = CInt(this_year - 1)
-        Dim nextYear As Integer = CInt(this_year + 1)
-        Dim lastYear As Integer
+        Dim theYear As Integer
         ' "1 BC" is stored as year 0. Any other text goes through CInt, which throws on
-        ' non-numeric input. lastYear holds the TheYearTextBox year and feeds DateFromTheYear for
-        ' the TheYear option, while theYear here holds this_year - 1.
+        ' non-numeric input. theYear holds the TheYearTextBox year and feeds DateFromTheYear for
+        ' the TheYear option.
         If TheYearTextBox.Text = "1 BC" Then
-            lastYear = 0
+            theYear = 0
         Else
-            lastYear = CInt(TheYearTextBox.Text)
+            theYear = CInt(TheYearTextBox.Text)
         End If
-        Dim yr1() As Integer = {this_year}
-        Dim yr2() As Integer = {theYear}
-        Dim yr3() As Integer = {nextYear}
-        Dim yr4() As Integer = {lastYear}
         ' With none of the four single-year boxes checked, a Gregorian box with a maximum of 1752
         ' or more lets the draw go ahead. If Julian and both century boxes are also unchecked,
         ' Gregorian with a bad maximum sends focus to that box and returns "" with questYear still
@@ -626,7 +619,7 @@ Partial Public Class Form1
             ElseIf .Equals(NextYearCheckBox.Name) Then
                 DateFromNextYear()
             ElseIf .Equals(TheYearCheckBox.Name) Then
-                DateFromTheYear(lastYear)
+                DateFromTheYear(theYear)
             ElseIf .Equals(JulianGregorianLinkCheckBox.Name) Then
                 DateFromLinkedCalendars()
             ElseIf .Equals(JulianCheckBox.Name) Then
