@@ -58,8 +58,8 @@ Partial Public Class Form1
     End Sub
     Private Function DateFromCenturyContainingYear() As String
         '' Gets a random date from a random year in the chosen century-containing range
-        Dim maxSoFar, CenturyContainsString, CenturyContainsInteger, centuryInInteger As Integer
-        maxSoFar = 1 'always 1st January for the first year in a century
+        Dim firstDay, daysInCentury, CenturyContainsInteger, centuryInInteger As Integer
+        firstDay = 1 'always 1st January for the first year in a century
         ' 1 BC is year 0, so its century runs from year 0 to 99.
         If CenturyContainsTextBox.Text = "1 BC" Then
             CenturyContainsInteger = 0
@@ -70,25 +70,25 @@ Partial Public Class Form1
         ' Centuries from 1800 on are wholly Gregorian and those before 1700 wholly Julian. The
         ' 1700s use Julian leap years, 1700 included, less the 11 days dropped in 1752.
         If CenturyContainsInteger > 1799 Then
-            CenturyContainsString = 36500 + GregorianLeaps(centuryInInteger, centuryInInteger + 99)
+            daysInCentury = 36500 + GregorianLeaps(centuryInInteger, centuryInInteger + 99)
         ElseIf CenturyContainsInteger < 1700 Then
-            CenturyContainsString = 36500 + JulianLeaps(centuryInInteger, centuryInInteger + 99)
+            daysInCentury = 36500 + JulianLeaps(centuryInInteger, centuryInInteger + 99)
         Else
-            CenturyContainsString = 36500 + JulianLeaps(centuryInInteger, centuryInInteger + 99) - 11
+            daysInCentury = 36500 + JulianLeaps(centuryInInteger, centuryInInteger + 99) - 11
         End If
         ' Random.Next excludes its upper bound, so the + 1 lets the century's last day be drawn.
-        questDayNumber = rand.Next(maxSoFar, CenturyContainsString + 1)
+        questDayNumber = rand.Next(firstDay, daysInCentury + 1)
         ' Day numbers start at 1 for 1 January, so 1 is subtracted before adding.
         DateFromCenturyContainingYear = AddDaysToDateYMDA(centuryInInteger, "jan", 1, questDayNumber - 1) 'convert day number in chosen century to YMDA date
     End Function
     '***************************************************
     Private Function DateFromCurrentCentury() As String
         '' Gets a random date from a random year in the current century
-        Dim maxSoFar, CurrentCenturyString, yearNumber As Integer
-        maxSoFar = 1 ' 1 Jan the first date in a century
+        Dim firstDay, daysInCentury, yearNumber As Integer
+        firstDay = 1 ' 1 Jan the first date in a century
         yearNumber = DateAndTime.Now.Year
-        CurrentCenturyString = 36500 + GregorianLeaps((yearNumber \ 100) * 100, (yearNumber \ 100) * 100 + 99)
-        questDayNumber = rand.Next(maxSoFar, CurrentCenturyString + 1)
+        daysInCentury = 36500 + GregorianLeaps((yearNumber \ 100) * 100, (yearNumber \ 100) * 100 + 99)
+        questDayNumber = rand.Next(firstDay, daysInCentury + 1)
         DateFromCurrentCentury = AddDaysToDateYMDA((yearNumber \ 100) * 100, "jan", 1, questDayNumber - 1)
     End Function '*******************************************************
     ''' <summary>
@@ -96,12 +96,12 @@ Partial Public Class Form1
     ''' at the 1752 change. With both boxes checked, the range runs from day 1 to the Gregorian end.
     ''' </summary>
     Private Function DateFromLinkedCalendars() As String
-        Dim maxSoFar, GregorianString As Integer
+        Dim firstDay, lastDay As Integer
         If JulianCheckBox.Checked Then
-            maxSoFar = 1 '1 January 1 BC
-            GregorianString = 640163 '2 Sep 1752, the last Julian date
+            firstDay = 1 '1 January 1 BC
+            lastDay = 640163 '2 Sep 1752, the last Julian date
         Else
-            maxSoFar = 640164 '14 Sep 1752 and subsequent days in Gregorian calendar
+            firstDay = 640164 '14 Sep 1752 and subsequent days in Gregorian calendar
         End If
         If GregorianCheckBox.Checked Then
             Dim endYear As Integer
@@ -118,14 +118,14 @@ Partial Public Class Form1
             If endYear = 1752 Then
                 ' 640272 is 31 December 1752: 14 September is 640164, plus 16 more September days,
                 ' plus 31 + 30 + 31 for the last three months.
-                GregorianString = 640272
+                lastDay = 640272
             Else
                 ' Each full year from 1753 to endYear adds 365, plus the leap days returned for
                 ' that span.
-                GregorianString = 640272 + GregorianLeaps(1753, endYear) + (endYear - 1753 + 1) * 365
+                lastDay = 640272 + GregorianLeaps(1753, endYear) + (endYear - 1753 + 1) * 365
             End If
         End If
-        questDayNumber = rand.Next(maxSoFar, GregorianString + 1)
+        questDayNumber = rand.Next(firstDay, lastDay + 1)
         ' The start day is added to the count, so day 0 of January plus the day number lands on
         ' that day.
         Return AddDaysToDateYMDA(0, "jan", 0, questDayNumber)
@@ -188,16 +188,15 @@ Partial Public Class Form1
     ''' questMonth, questDayOfMonth and questWeekday, and is also returned as weekday, day, month
     ''' name and a four-digit year.
     ''' </summary>
-    Public Function AddDaysToDateYMDA(startYearStr As Integer, startMonth As String, startDay As Integer, _
+    Public Function AddDaysToDateYMDA(startYear As Integer, startMonth As String, startDay As Integer, _
         startDaysToAdd As Integer) As String
         ''As well as giving weekday it also gives requested YMDA date as y&m&d&
-        Dim y, remainingDays As Int32
-        If Len(startYearStr) <> 4 Then
+        Dim remainingDays As Int32
+        If Len(startYear) <> 4 Then
             MsgBox("startYear is a four-digit string")
             Diagnostics.Debugger.Break() ' stop here if error occurs
         End If
-        y = startYearStr
-        questYear = y
+        questYear = startYear
         questMonth = ".xxx.jan.feb.mar.apr.may.jun.jul.aug.sep.oct.nov.dec".IndexOf("." & LCase(Mid(startMonth, 1, 3))) \ 4
         questDayOfMonth = startDay
         remainingDays = startDaysToAdd
@@ -219,26 +218,26 @@ Partial Public Class Form1
         End If
         remainingDays += questDayOfMonth
         questMonth = 0
-        Dim GetDaysInYear As Integer
+        Dim daysInYear As Integer
         If LeapYear(questYear) Then
-            GetDaysInYear = 366
+            daysInYear = 366
             ' 1752 has 366 − 11 = 355 days.
             If questYear = 1752 Then
-                GetDaysInYear = 355
+                daysInYear = 355
             End If
         Else
-            GetDaysInYear = 365
+            daysInYear = 365
         End If
         ' This only rolls forward, so the result is never before startYear. A count equal to the
         ' year length stays in that year as its last day.
-        Do While remainingDays > GetDaysInYear
+        Do While remainingDays > daysInYear
             questYear += 1
-            remainingDays -= GetDaysInYear
+            remainingDays -= daysInYear
             If LeapYear(questYear) Then
-                GetDaysInYear = 366
-                If questYear = 1752 Then GetDaysInYear = 355
+                daysInYear = 366
+                If questYear = 1752 Then daysInYear = 355
             Else
-                GetDaysInYear = 365
+                daysInYear = 365
             End If
         Loop
         daysInMonths(2) = 28 'reset February again
@@ -322,8 +321,8 @@ Partial Public Class Form1
             AnchorLabelA.Text = "The anchor day is 7 - (" & CStr(questYear \ 100) & " mod 7)"
             AnchorLabelB.Text = "(21 - " & CStr(questYear \ 100) & ")  mod 7 = "
         End If
-        Dim q_ChangeDate As String = CStr(questDayOfMonth) & " " & monthNames(questMonth) & " " & String.Format("{0:D4}", questYear)
-        TwoDigitCenturyLabel.Text = q_ChangeDate & "   To find the anchor day, start with the century number, " & CStr(questYear \ 100) & ", as follows..."
+        Dim questDateText As String = CStr(questDayOfMonth) & " " & monthNames(questMonth) & " " & String.Format("{0:D4}", questYear)
+        TwoDigitCenturyLabel.Text = questDateText & "   To find the anchor day, start with the century number, " & CStr(questYear \ 100) & ", as follows..."
         TwoDigitCenturyLabel.Left = CalendarTitleLabel.Right
         AnchorTextBox.Text = CStr(anchor)
         ' Each label's right edge is set against the left of the control after it, so the line
@@ -345,14 +344,14 @@ Partial Public Class Form1
         TwelvesLabel.Text = "Add 1 for every twelve years from " & centuryNumberLbl & " to " & String.Format("{0:D4}", questYear) & " = " & CStr(YearMod100) & " \ 12 ="
         AddTwelvesTextBox.Text = CStr(twelves)
         AddItToAnchorLabel.Text = "Add it to " & TheWeekdays(anchor) & "."
-        TwelvesAddedWeekdayLabel.Text = TheWeekdays(CInt((anchor + twelves) Mod 7))
+        TwelvesAddedWeekdayLabel.Text = TheWeekdays((anchor + twelves) Mod 7)
         AddItToAnchorLabel.Left = TwelvesAddedWeekdayLabel.Left - AddItToAnchorLabel.Width
         AddTwelvesTextBox.Left = AddItToAnchorLabel.Left - AddTwelvesTextBox.Width
         TwelvesLabel.Left = AddTwelvesTextBox.Left - TwelvesLabel.Width
         YearsRemainderLabel.Text = "Add 1 for each year of the remainder, (" & CStr(YearMod100) & " - (" & twelves & " x12)) mod 7 = " & CStr(remainder) & " mod 7 = "
         AddRemainderTextBox.Text = CStr(remainder Mod 7)
-        AddToAnchorAndTwelvesLabel.Text = "Add it to " & TheWeekdays(CInt((anchor + twelves) Mod 7)) & "."
-        RemainderAddedWeekdayLabel.Text = TheWeekdays(CInt((anchor + twelves + remainder) Mod 7))
+        AddToAnchorAndTwelvesLabel.Text = "Add it to " & TheWeekdays((anchor + twelves) Mod 7) & "."
+        RemainderAddedWeekdayLabel.Text = TheWeekdays((anchor + twelves + remainder) Mod 7)
         AddToAnchorAndTwelvesLabel.Left = RemainderAddedWeekdayLabel.Left - AddToAnchorAndTwelvesLabel.Width
         AddRemainderTextBox.Left = AddToAnchorAndTwelvesLabel.Left - AddRemainderTextBox.Width
         YearsRemainderLabel.Left = AddRemainderTextBox.Left - YearsRemainderLabel.Width
@@ -360,9 +359,9 @@ Partial Public Class Form1
         Dim extraLeaps As Integer = remainder \ 4 'add 1 for extra leap year
         GetDoomsdayLabel.Text = "Add 1 for each leap year in the remainder, (remainder \ 4) = (" & CStr(remainder) & " \ 4) = "
         LeapYearsInRemainderTextBox.Text = CStr(extraLeaps)
-        AddToAnchorTwelvesAndRemLabel.Text = "Add it to " & TheWeekdays(CInt((anchor + twelves + remainder) Mod 7)) & "."
-        DoomsdayWeekdayLabel.Text = TheWeekdays(CInt((anchor + twelves + remainder + extraLeaps) Mod 7))
-        DoomsdayLabel.Text = TheWeekdays(CInt((anchor + twelves + remainder + extraLeaps) Mod 7))
+        AddToAnchorTwelvesAndRemLabel.Text = "Add it to " & TheWeekdays((anchor + twelves + remainder) Mod 7) & "."
+        DoomsdayWeekdayLabel.Text = TheWeekdays((anchor + twelves + remainder + extraLeaps) Mod 7)
+        DoomsdayLabel.Text = TheWeekdays((anchor + twelves + remainder + extraLeaps) Mod 7)
         AddToAnchorTwelvesAndRemLabel.Left = DoomsdayWeekdayLabel.Left - AddToAnchorTwelvesAndRemLabel.Width
         LeapYearsInRemainderTextBox.Left = AddToAnchorTwelvesAndRemLabel.Left - LeapYearsInRemainderTextBox.Width
         GetDoomsdayLabel.Left = LeapYearsInRemainderTextBox.Left - GetDoomsdayLabel.Width
@@ -394,36 +393,35 @@ Partial Public Class Form1
             String.Format("{0:D4}", questYear) & "."
         DoomsdayDateLabel.Left = DoomsdayLabel.Left - DoomsdayDateLabel.Width
         InMonthLabel.Left = DoomsdayDateLabel.Left - InMonthLabel.Width
-        Dim weekdayOfQuestDate As Integer = (CInt((anchor + twelves + remainder + extraLeaps)) Mod 7)
+        Dim doomsdayWeekday As Integer = (anchor + twelves + remainder + extraLeaps) Mod 7
         DoomsdayDateText = CStr(DoomsdayList(questMonth))
         ' Mod keeps the dividend's sign, and adding 28 keeps the sum at 0 or more for any doomsday
         ' date up to 29, so the result is a valid weekday index. For weekday 3, 1 March and
         ' doomsday 7: (3 + 1 − 7 + 28) mod 7 = 4.
-        Dim qDateAdjource As Integer = (weekdayOfQuestDate + questDayOfMonth - DoomsdayList(questMonth) + 28) Mod 7
+        Dim requiredWeekday As Integer = (doomsdayWeekday + questDayOfMonth - DoomsdayList(questMonth) + 28) Mod 7
         DoomsdayToFinalLabel.Text = "From Doomsday to the required weekday is by inspection, or numerically, using weekday numbers 0 to 6." & vbCrLf &
             "That is, (weekday of Doomsday + required date - date of Doomsday + 28)  mod 7 = required weekday." & vbCrLf &
             "(Add 28, or any multiple of 7, to keep the numbers positive.)"
         ' The +28 is shown only when the sum would be negative, and the computed value is the same
         ' either way.
-        If weekdayOfQuestDate + questDayOfMonth < DoomsdayList(questMonth) Then
-            DateOfDoomsdayLabel.Text = "(" & CStr(weekdayOfQuestDate) & " + " & CStr(questDayOfMonth) & " - " &
-                CStr(DoomsdayList(questMonth)) & " + 28)  mod 7 = " & CStr(qDateAdjource) & ")."
+        If doomsdayWeekday + questDayOfMonth < DoomsdayList(questMonth) Then
+            DateOfDoomsdayLabel.Text = "(" & CStr(doomsdayWeekday) & " + " & CStr(questDayOfMonth) & " - " &
+                CStr(DoomsdayList(questMonth)) & " + 28)  mod 7 = " & CStr(requiredWeekday) & ")."
         Else
-            DateOfDoomsdayLabel.Text = "(" & CStr(weekdayOfQuestDate) & " + " & CStr(questDayOfMonth) & " - " &
-                CStr(DoomsdayList(questMonth)) & ")  mod 7 = " & CStr(qDateAdjource) & ")."
+            DateOfDoomsdayLabel.Text = "(" & CStr(doomsdayWeekday) & " + " & CStr(questDayOfMonth) & " - " &
+                CStr(DoomsdayList(questMonth)) & ")  mod 7 = " & CStr(requiredWeekday) & ")."
         End If
-        ReqWeekdayLabel.Text = TheWeekdays(qDateAdjource)
+        ReqWeekdayLabel.Text = TheWeekdays(requiredWeekday)
         DateOfDoomsdayLabel.Left = DoomsdayWeekdayLabel.Left - DateOfDoomsdayLabel.Width
         DoomsdayList(1) = 3
         DoomsdayList(2) = 28
-        Dim DoomsdayWeekday As String = TheWeekdays(qDateAdjource)
         ' questWeekday must come from the same date as questYear, questMonth and questDayOfMonth,
         ' otherwise this cross-check ends the program.
-        If qDateAdjource <> questWeekday Then
+        If requiredWeekday <> questWeekday Then
             MessageBox.Show("An internal error occurred." & vbCrLf & "Program will exit.")
             End
         End If
-        FinalWeekdayTextBox.Text = TheWeekdays(qDateAdjource)
+        FinalWeekdayTextBox.Text = TheWeekdays(requiredWeekday)
         FinalLabel.Text = "The weekday of " & questDayOfMonth & " " & MonthName(questMonth) & " " & String.Format("{0:D4}", questYear) & " is a "
         FinalLabel.Left = FinalLabelInitRight - FinalLabel.Width
         ' Only the first three letters count, ignoring case and leading spaces.
