@@ -7,7 +7,7 @@ Partial Public Class Form1
     Private Sub WriteLog(Optional ByRef RunningTest As Boolean = False)
         'This proc writes the result and time of all tests.
 
-        Dim fileOutReader As StreamWriter
+        Dim logWriter As StreamWriter
         ' Column widths for PadRight, which never cuts text, so a longer value pushes later
         ' columns right. The time "HH:mm:ss" is 8 characters, padded to 10.
         Dim columns() As Integer = {10, 20, 20, 12, 12, 9}
@@ -21,13 +21,13 @@ Partial Public Class Form1
         ' If this open fails, Firstlog switches logFileName to the "(2)" name and Resume Next
         ' carries on with NewFile set, so the open is tried once more below.
         On Error GoTo Firstlog
-        fileOutReader = My.Computer.FileSystem.OpenTextFileWriter(logPath & "\" & logFileName, True)
+        logWriter = My.Computer.FileSystem.OpenTextFileWriter(logPath & "\" & logFileName, True)
         On Error GoTo 0
         If NewFile Then
             ' A second failure jumps to LogFileError, which has no Resume and ends the sub, so
             ' nothing is logged on this call.
             On Error GoTo LogFileError
-            fileOutReader = My.Computer.FileSystem.OpenTextFileWriter(logPath & "\" & logFileName, True)
+            logWriter = My.Computer.FileSystem.OpenTextFileWriter(logPath & "\" & logFileName, True)
             On Error GoTo 0
         End If
 
@@ -38,17 +38,17 @@ Partial Public Class Form1
             Heading = "  Time".PadRight(columns(0)) & "Date as".PadRight(columns(1)) _
             & "     Date".PadRight(columns(2)) & "User's".PadRight(columns(3)) _
             & "Result".PadRight(columns(4)) & "True".PadRight(columns(5))
-            fileOutReader.WriteLine(Heading)
+            logWriter.WriteLine(Heading)
 
             Heading = " of day".PadRight(columns(0)) & "Entered".PadRight(columns(1)) _
             & "     Query".PadRight(columns(2)) & "Answer".PadRight(columns(3)) _
             & "Compared".PadRight(columns(4)) & "Weekday".PadRight(columns(5))
-            fileOutReader.WriteLine(Heading)
-            fileOutReader.WriteLine("")
+            logWriter.WriteLine(Heading)
+            logWriter.WriteLine("")
         End If
         If RunningTest Then
-            fileOutReader.WriteLine("Running built-in tests")
-            fileOutReader.WriteLine("")
+            logWriter.WriteLine("Running built-in tests")
+            logWriter.WriteLine("")
             ' RunningTest is ByRef, so clearing it also clears the caller's flag and the banner is
             ' written only once.
             RunningTest = False
@@ -56,7 +56,7 @@ Partial Public Class Form1
 
         ' With no date typed, only headings or the test banner are written.
         If Trim(DateTextBox.Text) = "" Then
-            fileOutReader.Close()
+            logWriter.Close()
             Exit Sub
         End If
 
@@ -88,8 +88,8 @@ Partial Public Class Form1
             & TheWeekdays(questWeekday).PadRight(columns(5))
         End If
 
-        fileOutReader.WriteLine(aLogLine)
-        fileOutReader.Close()
+        logWriter.WriteLine(aLogLine)
+        logWriter.Close()
         Exit Sub
 
 Firstlog:
@@ -254,17 +254,17 @@ CannotWrite:
         Dim DefaultStatus As Boolean = True
         Dim ChecktoSet As Boolean
         If File.Exists(iniPath) Then
-            Dim readerIniOptions As Integer = FreeFile()
+            Dim iniFileNumber As Integer = FreeFile()
 
             On Error GoTo CannotRead
             ' LockWrite keeps other writers out while the file is read. Only this open is covered
             ' by CannotRead.
-            FileOpen(readerIniOptions, iniPath, OpenMode.Input, OpenAccess.Read, OpenShare.LockWrite)
+            FileOpen(iniFileNumber, iniPath, OpenMode.Input, OpenAccess.Read, OpenShare.LockWrite)
             On Error GoTo 0
             Dim InitLine As String
             Dim pos As Integer = -1
-            Do Until EOF(readerIniOptions)
-                InitLine = Trim(LineInput(readerIniOptions))
+            Do Until EOF(iniFileNumber)
+                InitLine = Trim(LineInput(iniFileNumber))
 
                 If InitLine = "" Then Continue Do
                 If InitLine.IndexOf("initial", StringComparison.OrdinalIgnoreCase) >= 0 Then
@@ -356,7 +356,7 @@ CannotWrite:
                     End If
                 End If
             Loop
-            FileClose(readerIniOptions)
+            FileClose(iniFileNumber)
         End If
         If DefaultStatus Then
             SetInitialDefaults()
@@ -472,10 +472,9 @@ CannotRead:
         End If
     End Sub
 
-    Private Sub AnyYearTextBox_TextChanged(sender As Object, e As EventArgs) _
+    Private Sub TheYearTextBox_TextChanged(sender As Object, e As EventArgs) _
     Handles _
     TheYearTextBox.TextChanged
-        'This event procedure handler is common to all the year textboxes
         'Restrict the textboxes to only contain dates less than 2800
         'If less than 4 digits, and on entering a numeric character, this
         'Also needs to be checked against 2800 or more to show that a
