@@ -66,11 +66,10 @@ Partial Public Class Form1
 
         Dim i As Integer
         Dim k As Integer
-        Dim something As String = LCase(PickDateText)
-        Dim thing As String() = something.Split(" "c)
+        Dim dateWords As String() = LCase(PickDateText).Split(" "c)
 
         ' A date has at most a day, a month and a year.
-        If thing.Length > 3 Then
+        If dateWords.Length > 3 Then
             'more than 3 words in DateTextBox
             InvalidTestDate()
             DateIsValidRunning = False
@@ -80,26 +79,26 @@ Partial Public Class Form1
         End If
 
         ' At most two words can be text, for example a month name and an ordinal such as "3rd".
-        Dim numCount As Integer = 0 'count the number of words that are not numeric
-        For j = 0 To UBound(thing)
-            If Not IsNumeric(thing(j)) Then numCount += 1
+        Dim textWordCount As Integer = 0 'count the number of words that are not numeric
+        For j = 0 To UBound(dateWords)
+            If Not IsNumeric(dateWords(j)) Then textWordCount += 1
         Next
-        If numCount > 2 Then
+        If textWordCount > 2 Then
             InvalidTestDate()
             DateIsValidRunning = False
-            'more than 2 thing in thing are non numeric
+            'more than 2 words are non numeric
             Return validDateEnteredGbl
         End If
 
         'First See if any month words are in the DateEntered
-        For j = 0 To UBound(thing)
+        For j = 0 To UBound(dateWords)
 
-            If thing(j) = "X" Then Continue For
+            If dateWords(j) = "X" Then Continue For
 
             ' A word starting with a letter must be a month name. Only its first three letters are
             ' matched, so "september" and "sep" both give 9. Words shorter than three letters are
             ' marked as used without setting a month.
-            If Not IsNumeric(Mid(thing(j), 1, 1)) Then
+            If Not IsNumeric(Mid(dateWords(j), 1, 1)) Then
                 'there are no spaces in the date -
                 'hopefully it contains only ordinals and a month (no years yet)
                 'the month may be specified by the stuff before the first space
@@ -107,22 +106,22 @@ Partial Public Class Form1
 
                 'get the numeric value of the first 3 letters of the month
                 'month must have at least 3 letters in the month code
-                i = ".xxx.jan.feb.mar.apr.may.jun.jul.aug.sep.oct.nov.dec".IndexOf("." & Mid(thing(j), 1, 3))
+                i = ".xxx.jan.feb.mar.apr.may.jun.jul.aug.sep.oct.nov.dec".IndexOf("." & Mid(dateWords(j), 1, 3))
 
-                If i = -1 OrElse thing(j) = "X" Then
+                If i = -1 OrElse dateWords(j) = "X" Then
                     InvalidTestDate()
                     DateIsValidRunning = False
                     'not a correct date
                     Return validDateEnteredGbl
                 End If
-                If Len(thing(j)) < 3 Then
-                    thing(j) = "X" 'will flag that this weird entry has been used
+                If Len(dateWords(j)) < 3 Then
+                    dateWords(j) = "X" 'will flag that this weird entry has been used
                 Else
                     ' The list starts with the ".xxx" filler so ".jan" sits at index 4. Integer
                     ' division by 4 then gives 1 for jan, up to 12 for dec at index 48.
                     questMonth = i \ 4 ' determine just 1 to 12
 
-                    thing(j) = "X" 'will flag that this entry has been used
+                    dateWords(j) = "X" 'will flag that this entry has been used
 
                 End If
             End If
@@ -130,10 +129,10 @@ Partial Public Class Form1
 
         'Secondly See if any ordinal numbers are in the DateEntered
         'is entered as a BC date if number is negative
-        For j = 0 To UBound(thing)
-            If thing(j) <> "X" Then
-                If IsNumeric(Mid(thing(j), 1, 1)) Then
-                    If Not IsNumeric(thing(j)) Then
+        For j = 0 To UBound(dateWords)
+            If dateWords(j) <> "X" Then
+                If IsNumeric(Mid(dateWords(j), 1, 1)) Then
+                    If Not IsNumeric(dateWords(j)) Then
                         'check for ordinal post fixes
                         If questDayOfMonth <> 0 Then 'to many ordinals
                             InvalidTestDate()
@@ -145,7 +144,7 @@ Partial Public Class Form1
                         'Its an ordinal or a BC year
                         ' ***********************************
 
-                        i = (ConvertOrdinalToInt(thing(j)))
+                        i = (ConvertOrdinalToInt(dateWords(j)))
 
                         ' ConvertOrdinalToInt returns a negative number for a one-letter suffix
                         ' such as "3r", so the range check uses the absolute value. A result of 0
@@ -161,11 +160,11 @@ Partial Public Class Form1
                         If i < 0 Then
 
                             questDayOfMonth = -i
-                            thing(j) = "X" 'will flag that this entry has been used
+                            dateWords(j) = "X" 'will flag that this entry has been used
 
                         Else
                             questDayOfMonth = i
-                            thing(j) = "X" 'will flag that this entry has been used
+                            dateWords(j) = "X" 'will flag that this entry has been used
                         End If
 
                     End If
@@ -173,14 +172,14 @@ Partial Public Class Form1
             End If
         Next
         'Thirdly See if any year numbers are in the DateEntered
-        For j = 0 To UBound(thing)
-            If thing(j) <> "X" Then
+        For j = 0 To UBound(dateWords)
+            If dateWords(j) <> "X" Then
                 ' Only words that passed IsNumeric reach here, because the month and ordinal
                 ' passes marked or rejected all the others. A value above 31, or exactly 0, cannot
                 ' be a day or a month, so it is a year. CDbl takes a number of any length, and a
                 ' year above 9999 is held at 10000, so CInt cannot overflow and the check below
                 ' rejects it.
-                If CDbl(thing(j)) > 31 OrElse CInt(thing(j)) = 0 Then
+                If CDbl(dateWords(j)) > 31 OrElse CInt(dateWords(j)) = 0 Then
                     'it's a year in all languages
 
                     If questYear >= 0 Then
@@ -190,8 +189,8 @@ Partial Public Class Form1
                         Return validDateEnteredGbl
                     End If
 
-                    questYear = CInt(Math.Min(CDbl(thing(j)), 10000))
-                    thing(j) = "X" 'will flag that this entry has been used
+                    questYear = CInt(Math.Min(CDbl(dateWords(j)), 10000))
+                    dateWords(j) = "X" 'will flag that this entry has been used
 
                     If questYear > 9999 Then
                         'year is not a 4 digit number or less
@@ -210,11 +209,11 @@ Partial Public Class Form1
 
         If questDayOfMonth = 0 _
         AndAlso questYear >= 0 Then
-            For j = 0 To UBound(thing)
-                If thing(j) <> "X" Then
-                    If CInt(thing(j)) > 12 Then
-                        questDayOfMonth = CInt(thing(j))
-                        thing(j) = "X" 'will flag that this entry has been used
+            For j = 0 To UBound(dateWords)
+                If dateWords(j) <> "X" Then
+                    If CInt(dateWords(j)) > 12 Then
+                        questDayOfMonth = CInt(dateWords(j))
+                        dateWords(j) = "X" 'will flag that this entry has been used
 
                         If questDayOfMonth > 31 Then
                             InvalidTestDate()
@@ -233,10 +232,10 @@ Partial Public Class Form1
         If questDayOfMonth <> 0 AndAlso
            questYear >= 0 AndAlso
            questMonth = 0 Then
-            For j = 0 To UBound(thing)
-                If thing(j) <> "X" Then
-                    questMonth = CInt(thing(j))
-                    thing(j) = "X" 'will flag that this entry has been used
+            For j = 0 To UBound(dateWords)
+                If dateWords(j) <> "X" Then
+                    questMonth = CInt(dateWords(j))
+                    dateWords(j) = "X" 'will flag that this entry has been used
                 End If
                 ' Any remaining number is taken as the month, so one above 12 rejects the date.
                 If questMonth > 12 Then
@@ -250,7 +249,7 @@ Partial Public Class Form1
 
         'TEST for proper final values
 
-        If thing.Length <> 3 Then
+        If dateWords.Length <> 3 Then
             'not a correct date
             DateIsValidRunning = False
             ' One- and two-word entries stop here without the red Invalid Date marking.
@@ -264,10 +263,10 @@ Partial Public Class Form1
             'in the order m d, y, d m y, m y d
 
             For Each k In {1, 0, 2}
-                If thing(k) <> "X" AndAlso Math.Abs(CInt(thing(k))) <= 12 Then
+                If dateWords(k) <> "X" AndAlso Math.Abs(CInt(dateWords(k))) <= 12 Then
                     'it's a month
-                    questMonth = CInt(thing(k))
-                    thing(k) = "X"
+                    questMonth = CInt(dateWords(k))
+                    dateWords(k) = "X"
                     Exit For
                 End If
             Next
@@ -277,10 +276,10 @@ Partial Public Class Form1
         ' day 5.
         If questYear < 0 Then
             For Each k In {2, 0, 1}
-                If thing(k) <> "X" AndAlso CInt(thing(k)) <= 9999 Then
+                If dateWords(k) <> "X" AndAlso CInt(dateWords(k)) <= 9999 Then
                     'it's a year
-                    questYear = CInt(thing(k))
-                    thing(k) = "X"
+                    questYear = CInt(dateWords(k))
+                    dateWords(k) = "X"
                     Exit For
                 End If
             Next
@@ -288,10 +287,10 @@ Partial Public Class Form1
 
         If questDayOfMonth = 0 Then
             For Each k In {0, 1, 2}
-                If thing(k) <> "X" AndAlso CInt(thing(k)) <= 31 Then
+                If dateWords(k) <> "X" AndAlso CInt(dateWords(k)) <= 31 Then
                     'it's a day of month
-                    questDayOfMonth = CInt(thing(k))
-                    thing(k) = "X"
+                    questDayOfMonth = CInt(dateWords(k))
+                    dateWords(k) = "X"
                     Exit For
                 End If
             Next
@@ -299,11 +298,11 @@ Partial Public Class Form1
 
         If questYear < 0 Then
             For Each k In {2, 0, 1}
-                If thing(k) <> "X" AndAlso
-                    CInt(thing(k)) <= 9999 Then
+                If dateWords(k) <> "X" AndAlso
+                    CInt(dateWords(k)) <= 9999 Then
                     'it's a year
-                    questYear = CInt(thing(k))
-                    thing(k) = "X"
+                    questYear = CInt(dateWords(k))
+                    dateWords(k) = "X"
                     Exit For
                 End If
             Next
@@ -462,9 +461,9 @@ Partial Public Class Form1
         validDateEnteredGbl = False
         resultGbl = False
 
-        Dim b As Boolean = System.Windows.Forms.Control.IsKeyLocked(Keys.CapsLock)
+        Dim capitals As Boolean = System.Windows.Forms.Control.IsKeyLocked(Keys.CapsLock)
 
-        If b Then
+        If capitals Then
             DatesGroupBox.Text = New String(" "c, 43) & "Caps Lock Is On"
             DatesGroupBox.ForeColor = Color.Red
         Else
@@ -472,7 +471,7 @@ Partial Public Class Form1
             DatesGroupBox.ForeColor = Color.Black
         End If
 
-        b = e.Shift OrElse System.Windows.Forms.Control.IsKeyLocked(Keys.CapsLock)
+        capitals = e.Shift OrElse System.Windows.Forms.Control.IsKeyLocked(Keys.CapsLock)
         ' At 19 characters or more the placeholder handling is skipped; the key itself is not
         ' blocked.
         If Len(DateTextBox.Text) >= 19 Then
@@ -487,8 +486,8 @@ Partial Public Class Form1
 
         ' Unshifted digits, minus, slash and backslash fall through. Any other key leaves the text
         ' as it is.
-        If b OrElse (e.KeyCode < Keys.D0 OrElse e.KeyCode > Keys.D9) Then
-            If b OrElse
+        If capitals OrElse (e.KeyCode < Keys.D0 OrElse e.KeyCode > Keys.D9) Then
+            If capitals OrElse
                     e.KeyCode <> Keys.OemMinus AndAlso
                     e.KeyCode <> Keys.OemQuestion AndAlso
                         Not (e.KeyCode = Keys.OemPipe Or e.KeyCode = Keys.OemBackslash) Then 'backslash
