@@ -185,32 +185,32 @@ Partial Public Class Form1
         ' reach here.
         If UserAnswerTextBox.Text = "Enter a weekday" Then Exit Sub
         CompleteUserAnswerRunning = True
-        Dim UserAnYrTrimLcase As String = LCase(Trim(UserAnswerTextBox.Text))
+        Dim UserAnswerTrimLcase As String = LCase(Trim(UserAnswerTextBox.Text))
         ' Full names are cut to two letters so that the abbreviation branch below expands them. "
         ' WEDNESDAY" becomes "We", then "Wednesday". The prefix test also accepts trailing text,
         ' such as "fridays".
-        If InStr(UserAnYrTrimLcase, "day", CompareMethod.Text) > 0 Then  'Chcks for a full weekday.
-            If Strings.Left(UserAnYrTrimLcase, 6) = "monday" Then UserAnYrTrimLcase = "Mo"
-            If Strings.Left(UserAnYrTrimLcase, 7) = "tuesday" Then UserAnYrTrimLcase = "Tu"
-            If Strings.Left(UserAnYrTrimLcase, 9) = "wednesday" Then UserAnYrTrimLcase = "We"
-            If Strings.Left(UserAnYrTrimLcase, 8) = "thursday" Then UserAnYrTrimLcase = "Th"
-            If Strings.Left(UserAnYrTrimLcase, 6) = "friday" Then UserAnYrTrimLcase = "Fr"
-            If Strings.Left(UserAnYrTrimLcase, 8) = "saturday" Then UserAnYrTrimLcase = "Sa"
-            If Strings.Left(UserAnYrTrimLcase, 6) = "sunday" Then UserAnYrTrimLcase = "Su"
+        If InStr(UserAnswerTrimLcase, "day", CompareMethod.Text) > 0 Then  'Chcks for a full weekday.
+            If Strings.Left(UserAnswerTrimLcase, 6) = "monday" Then UserAnswerTrimLcase = "Mo"
+            If Strings.Left(UserAnswerTrimLcase, 7) = "tuesday" Then UserAnswerTrimLcase = "Tu"
+            If Strings.Left(UserAnswerTrimLcase, 9) = "wednesday" Then UserAnswerTrimLcase = "We"
+            If Strings.Left(UserAnswerTrimLcase, 8) = "thursday" Then UserAnswerTrimLcase = "Th"
+            If Strings.Left(UserAnswerTrimLcase, 6) = "friday" Then UserAnswerTrimLcase = "Fr"
+            If Strings.Left(UserAnswerTrimLcase, 8) = "saturday" Then UserAnswerTrimLcase = "Sa"
+            If Strings.Left(UserAnswerTrimLcase, 6) = "sunday" Then UserAnswerTrimLcase = "Su"
         End If
         ' Digits 0 to 6 index TheWeekdays directly. Of the letters, only m, w and f start one
         ' weekday. A lone s or t is kept as typed until a second letter decides it.
-        If Len(UserAnYrTrimLcase) = 1 Then 'Checks arbitrary single character entries.
-            If IsNumeric(UserAnYrTrimLcase) _
-            AndAlso Val(UserAnYrTrimLcase) >= 0 AndAlso Val(UserAnYrTrimLcase) <= 6 Then
-                UserWeekday = TheWeekdays(CInt(UserAnYrTrimLcase))
+        If Len(UserAnswerTrimLcase) = 1 Then 'Checks arbitrary single character entries.
+            If IsNumeric(UserAnswerTrimLcase) _
+            AndAlso Val(UserAnswerTrimLcase) >= 0 AndAlso Val(UserAnswerTrimLcase) <= 6 Then
+                UserWeekday = TheWeekdays(CInt(UserAnswerTrimLcase))
                 AnswerChangedByProgram = True
                 UserAnswerTextBox.Text = UserWeekday
                 AnswerChangedByProgram = False
                 ' The caret goes to the end so that further typing follows the completed name.
                 UserAnswerTextBox.Select(UserAnswerTextBox.Text.Length, 0)
             Else
-                Select Case LCase(UserAnYrTrimLcase)
+                Select Case LCase(UserAnswerTrimLcase)
                     Case "m"
                         UserWeekday = "Monday"
                     Case "w"
@@ -229,10 +229,10 @@ Partial Public Class Form1
                 AnswerChangedByProgram = False
                 UserAnswerTextBox.Select(UserWeekday.Length, 0)
             End If
-        ElseIf Len(UserAnYrTrimLcase) >= 2 Then 'Checks abbreviated weekdays.
+        ElseIf Len(UserAnswerTrimLcase) >= 2 Then 'Checks abbreviated weekdays.
             ' Only the first two letters count, so anything after them is replaced by the full
             ' name.
-            Select Case LCase(Mid(UserAnYrTrimLcase, 1, 2))
+            Select Case LCase(Mid(UserAnswerTrimLcase, 1, 2))
                 Case "su"
                     UserWeekday = "Sunday"
                 Case "mo"
@@ -358,15 +358,15 @@ Partial Public Class Form1
         ' Worked example: "12--/5" with the caret after "/" (position 5) holds a run of three
         ' separators. The second "-" is removed, giving "12-/5" with the caret at 4, still just
         ' after "/".
-        Dim datePath As String = DateTextBox.Text
+        Dim dateText As String = DateTextBox.Text
         Dim startingPos As Integer = DateTextBox.SelectionStart
-        Dim textLength As Integer = Len(datePath)
+        Dim textLength As Integer = Len(dateText)
         Dim separatorcount As Integer = 0
         Dim i As Integer
         For i = 1 To textLength
             ' This literal holds the same six characters as separators above, and the two lists
             ' must change together.
-            If "-/\ ,.".Contains(Mid(datePath, i, 1)) Then
+            If "-/\ ,.".Contains(Mid(dateText, i, 1)) Then
                 ' The count restarts at every non-separator, so only three separators in a row
                 ' anywhere in the text trigger the change below.
                 separatorcount = separatorcount + 1
@@ -378,28 +378,28 @@ Partial Public Class Form1
             End If
         Next
         ' startingPos > 0 is needed because prevChar indexes startingPos - 1.
-        If separatorcount = 3 AndAlso startingPos > 0 AndAlso datePath.Length > 1 Then
+        If separatorcount = 3 AndAlso startingPos > 0 AndAlso dateText.Length > 1 Then
             'This changes the effect, so that
             'the third sep does not deletoe the second sep if it is the same.
-            Dim prevPrevChar As Char = If(startingPos > 1, datePath(startingPos - 2), Nothing)
-            Dim prevChar As Char = If(startingPos > 0, datePath(startingPos - 1), Nothing)
-            Dim nextChar As Char = If(startingPos < datePath.Length, datePath(startingPos), Nothing)
+            Dim prevPrevChar As Char = If(startingPos > 1, dateText(startingPos - 2), Nothing)
+            Dim prevChar As Char = If(startingPos > 0, dateText(startingPos - 1), Nothing)
+            Dim nextChar As Char = If(startingPos < dateText.Length, dateText(startingPos), Nothing)
 
             ' When the caret follows two separators, the earlier one is dropped and the caret
             ' moves back one. Otherwise, with one separator on each side of the caret, the one
             ' after it is dropped and the caret stays.
             If separators.Contains(prevPrevChar) AndAlso separators.Contains(prevChar) Then
                 ' Case: --/ -> remove one of the consecutive duplicates
-                datePath = datePath.Remove(startingPos - 2, 1)
+                dateText = dateText.Remove(startingPos - 2, 1)
                 dateChangedByProgram = True
-                DateTextBox.Text = datePath
+                DateTextBox.Text = dateText
                 dateChangedByProgram = False
                 DateTextBox.SelectionStart = startingPos - 1
             ElseIf separators.Contains(prevChar) AndAlso separators.Contains(nextChar) Then
                 ' Case: /-- -> remove one of the consecutive duplicates
-                datePath = datePath.Remove(startingPos, 1)
+                dateText = dateText.Remove(startingPos, 1)
                 dateChangedByProgram = True
-                DateTextBox.Text = datePath
+                DateTextBox.Text = dateText
                 dateChangedByProgram = False
                 DateTextBox.SelectionStart = startingPos
             End If
@@ -687,7 +687,7 @@ Partial Public Class Form1
     Private Function DateFromJulian() As String
 
         Dim j_day_min As Integer = 1          '1 January 1 BC, i.e. year 0
-        Dim j_day_max As Integer = 640163     'mid Sept 1582 day, one before change-over day.
+        Dim j_day_max As Integer = 640163     '2 Sep 1752, one before change-over day.
 
         ' The upper bound of Next is exclusive, hence the + 1. The Julian range ends at 640163 and
         ' the Gregorian one starts at 640164, so the two ranges meet with no gap or overlap.
