@@ -44,7 +44,7 @@ Public Class NotesForm
         Me.MaximumSize = New Size(634, 630)
 
         ' set up initial visibility with general comments
-        Visiblility("General Comments", "GeneralLabel")
+        Visibility("General Comments", "GeneralLabel")
 
     End Sub
     Private Sub NotesForm_closing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
@@ -61,7 +61,7 @@ Public Class NotesForm
     ''' Stopping here makes the timer one-shot, so each accepted click unblocks the buttons after
     ''' exactly one interval.
     ''' </summary>
-    Private Sub Timer1_Tick() Handles Timer2.Tick
+    Private Sub Timer2_Tick() Handles Timer2.Tick
 
         ' re-entry is permitted after timer stops
         DoNotReEnter2 = False
@@ -69,7 +69,7 @@ Public Class NotesForm
 
     End Sub
 
-    Private Sub Visiblility(ByVal TitleText As String, ByVal LabName As String)
+    Private Sub Visibility(ByVal TitleText As String, ByVal LabName As String)
 
         Dim ctrl As Control
 
@@ -108,7 +108,7 @@ Public Class NotesForm
         ' blocks re-entry for the timer interval
 
         If DoNotReEnter2 = False Then
-            Visiblility("General Comments", "GeneralLabel")
+            Visibility("General Comments", "GeneralLabel")
             DoNotReEnter2 = True
             Timer2.Interval = timerInterval2
             Timer2.Start()
@@ -124,7 +124,7 @@ Public Class NotesForm
 
         If DoNotReEnter2 = False Then
 
-            Visiblility("Century Anchor - Julian Calendar", "CenturyAnchorLabelJ")
+            Visibility("Century Anchor - Julian Calendar", "CenturyAnchorLabelJ")
 
             TitleLabel2.Text = "Century Anchor - Gregorian Calendar"
             TitleLabel2.AutoSize = True
@@ -153,7 +153,7 @@ Public Class NotesForm
         ' blocks re-entry for the timer interval
 
         If DoNotReEnter2 = False Then
-            Visiblility("Random Date Selection", "RandomDateLabel")
+            Visibility("Random Date Selection", "RandomDateLabel")
             DoNotReEnter2 = True
             Timer2.Interval = timerInterval2
             Timer2.Start()
@@ -167,7 +167,7 @@ Public Class NotesForm
         ' blocks re-entry for the timer interval
 
         If DoNotReEnter2 = False Then
-            Visiblility("Slippage", "SlippageLabel")
+            Visibility("Slippage", "SlippageLabel")
             DoNotReEnter2 = True
             Timer2.Interval = timerInterval2
             Timer2.Start()
@@ -180,7 +180,7 @@ Public Class NotesForm
         ' blocks re-entry for the timer interval
 
         If DoNotReEnter2 = False Then
-            Visiblility("Understanding the Algorithm", "AlgorithmLabel")
+            Visibility("Understanding the Algorithm", "AlgorithmLabel")
             DoNotReEnter2 = True
             Timer2.Interval = timerInterval2
             Timer2.Start()
@@ -194,7 +194,7 @@ Public Class NotesForm
         ' blocks re-entry for the timer interval
 
         If DoNotReEnter2 = False Then
-            Visiblility("About Mnemonics", "MnemonicsLabelB")
+            Visibility("About Mnemonics", "MnemonicsLabelB")
             DoNotReEnter2 = True
             Timer2.Interval = timerInterval2
             Timer2.Start()
@@ -208,7 +208,7 @@ Public Class NotesForm
         ' blocks re-entry for the timer interval
 
         If DoNotReEnter2 = False Then
-            Visiblility("From Doomsday to the Answer", "AnswerLabel")
+            Visibility("From Doomsday to the Answer", "AnswerLabel")
             DoNotReEnter2 = True
             Timer2.Interval = timerInterval2
             Timer2.Start()
@@ -327,10 +327,9 @@ Public Class NotesForm
     End Sub
 
     ''' <summary>
-    ''' Despite its name, this handler serves Label08. Label01, Label09 and Label12 are headings or
-    ''' notes and have no click handler.
+    ''' Label01, Label09 and Label12 are headings or notes and have no click handler.
     ''' </summary>
-    Private Sub Label09_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label08.Click
+    Private Sub Label08_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label08.Click
         System.Diagnostics.Process.Start(Label08.Text)
     End Sub
 
