@@ -303,7 +303,6 @@ Partial Public Class Form1
         ' are deleted. When there are fewer logs than fileCount, Take gets a negative count and
         ' returns nothing.
         Dim filesToDelete = logFiles.Take(logFiles.Count - fileCount)
-        Dim errorInfo As Exception
         Dim rep As Integer
 
         If filesToDelete.Count > 0 Then
@@ -320,9 +319,8 @@ Partial Public Class Form1
                     Try
                         logFile.Delete()
                     Catch ex As Exception
-                        errorInfo = ex
                         MsgBox($"Error deleting file {logFile.FullName}" & vbCrLf & vbCrLf &
-                               errorInfo.Message & vbCrLf & vbCrLf &
+                               ex.Message & vbCrLf & vbCrLf &
                                "Program will exit.", MsgBoxStyle.OkOnly, "Unable to Delete file")
                         ' The first failed delete stops the loop, so any later files in the list
                         ' stay on disk. Closing is not cancelled.
