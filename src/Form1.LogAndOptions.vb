@@ -649,7 +649,7 @@ Handles MaxLogFilesTextbox.TextChanged
     End Sub
 
     Private Function PrelimDateScan() As Boolean
-        'Only called from within EvaluateDate, which only runs if DateIsValid
+        'Called before an answer is checked, shown or worked out.
 
         'So if there is no error, mostly likely reason for failure in getting the weekday
         'is that the Doomsday is not one of the tickboxed days
